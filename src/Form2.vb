@@ -549,15 +549,14 @@ Public Class Form2
 
     Private Function FP_GetExcelInstance(ByRef objExcelApp As Object, _
                                 ByVal strTitle As String) As Boolean
-        Dim typExcel As Type
-        typExcel = Type.GetTypeFromProgID(g_cnsExcelApplication)
-        If typExcel Is Nothing Then
+        ' This starts a new Excel instance through COM late binding.
+        Try
+            objExcelApp = CreateObject(g_cnsExcelApplication)
+        Catch
             MessageBox.Show("Excelがインストールされていません。", strTitle)
             FP_GetExcelInstance = False
             Exit Function
-        End If
-        ' This starts a new Excel instance through COM late binding.
-        objExcelApp = Activator.CreateInstance(typExcel)
+        End Try
         objExcelApp.Visible = True
         FP_GetExcelInstance = True
 
