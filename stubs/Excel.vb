@@ -2,7 +2,6 @@
 ' VB's CreateObject makes it from this dll beside the program's exe. It holds just what Form2's
 ' Excel出力 calls: cells keep what is written, and when Visible becomes True the used rows are
 ' printed to standard output, tab-separated, so a person can read the export.
-Imports System.Collections.Generic
 Imports System.Runtime.InteropServices
 
 Namespace Excel

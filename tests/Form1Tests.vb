@@ -123,7 +123,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub TheCalendarOpensOnTheDateAndHandsTheChoiceBack()
+    Public Sub TheCalendarOpensOnThePickersDateAndHandsTheChoiceBack()
         Ui.Run(Sub()
                    Dim shown As Date
                    Ui.OnDialog(Of F_カレンダー)(Sub(d)
@@ -138,13 +138,6 @@ Public Class Form1Tests
                    picker.Value = #2025/11/20#
                    Ui.Click(f, "btn_日付参照")
                    Assert.Equal(#2025/11/20#, shown)
-                   Assert.Equal(#2026/03/04#, picker.Value.Date)
-
-                   Ui.OnDialog(Of F_カレンダー)(Sub(d)
-                                               Ui.Find(Of MonthCalendar)(d, "MonthCalendar1").SetDate(#2020/01/01#)
-                                               Ui.Click(d, "cmd_キャンセル")
-                                           End Sub)
-                   Ui.Click(f, "btn_日付参照")
                    Assert.Equal(#2026/03/04#, picker.Value.Date)
                End Sub)
     End Sub

@@ -35,6 +35,7 @@ Public Class Form2Tests
                    Assert.Equal({2, 1}, Search(f, "金額from", "1,000", "金額to", "5,000"))
                    Assert.Equal({4}, Search(f, "電子帳票No", "4"))
                    Assert.Equal({4, 1}, Search(f, "伝票No", "100"))
+                   Assert.Empty(Search(f, "伝票No", "X-"))
                    Assert.Equal("取引先", Ui.Find(Of DataGridView)(f, "dataGridView1").Columns(2).HeaderText)
                    Assert.Empty(Ui.Messages)
                End Sub)
@@ -49,14 +50,6 @@ Public Class Form2Tests
                    Assert.Empty(Search(f, "取引先名", "北海道", "支払先名", "ＡＢＣ"))
                    Ui.Find(Of CheckBox)(f, "chk_or").Checked = True
                    Assert.Equal({4, 2}, Search(f, "取引先名", "北海道", "支払先名", "ＡＢＣ"))
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub SlipNumbersMatchAtTheirEndOnly()
-        Ui.Run(Sub()
-                   AddRecords()
-                   Assert.Empty(Search(OpenForm2(), "伝票No", "X-"))
                End Sub)
     End Sub
 

@@ -1,5 +1,3 @@
-Imports System.Collections.Generic
-Imports System.Data
 Imports System.Data.Odbc
 Imports System.IO
 Imports System.Reflection
