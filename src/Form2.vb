@@ -334,8 +334,14 @@ Public Class Form2
             ' VB strings have no escape sequences, so this inserts two backslashes between the
             ' folder and the file name.
             kara = 保存場所.Text + "\\" + kara
-            ' The file is opened with whatever program the shell associates with it.
-            ps.StartInfo.FileName = kara
+            ' The file is opened with whatever program the shell associates with it. On Unix,
+            ' Mono's shell execute never reaches the desktop's opener, so xdg-open is named.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                ps.StartInfo.FileName = "xdg-open"
+                ps.StartInfo.Arguments = """" + kara.Replace("\", "/") + """"
+            Else
+                ps.StartInfo.FileName = kara
+            End If
             ps.Start()
         End If
 

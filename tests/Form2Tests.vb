@@ -118,25 +118,29 @@ Public Class Form2Tests
     <Fact>
     Public Sub ClickingTheFileColumnShellExecutesTheStoredFile()
         Ui.Run(Sub()
-                   ' Debian's Mono never starts a desktop opener, so the stored file is made a
-                   ' program: shell-executing <save_fold>\<fnm> then runs it.
+                   ' A recording xdg-open, first on PATH, stands for the desktop's opener.
                    Ui.AddRecord(1, "2026/01/01", "取引先", "", 1)
-                   Dim stored = Path.Combine(Ui.WorkDir, "save", "1_doc1.pdf")
                    Dim marker = Path.Combine(Ui.WorkDir, "opened")
-                   File.WriteAllText(stored, "#!/bin/sh" & vbLf & "touch " & marker & vbLf)
-                   Diagnostics.Process.Start("chmod", "+x " & stored).WaitForExit()
-
-                   Dim f = OpenForm2()
-                   Search(f)
-                   Dim grid = Ui.Find(Of DataGridView)(f, "dataGridView1")
-                   grid.CurrentCell = grid(5, 0)
-                   Ui.Raise(grid, "CellContentClick", New DataGridViewCellEventArgs(5, 0))
-                   Dim waited = 0
-                   While Not File.Exists(marker) AndAlso waited < 5000
-                       Threading.Thread.Sleep(100)
-                       waited += 100
-                   End While
-                   Assert.True(File.Exists(marker))
+                   Dim opener = Path.Combine(Ui.WorkDir, "xdg-open")
+                   File.WriteAllText(opener, "#!/bin/sh" & vbLf & "realpath ""$1"" > " & marker & ".tmp && mv " & marker & ".tmp " & marker & vbLf)
+                   Diagnostics.Process.Start("chmod", "+x " & opener).WaitForExit()
+                   Dim pathBefore = Environment.GetEnvironmentVariable("PATH")
+                   Environment.SetEnvironmentVariable("PATH", Ui.WorkDir & ":" & pathBefore)
+                   Try
+                       Dim f = OpenForm2()
+                       Search(f)
+                       Dim grid = Ui.Find(Of DataGridView)(f, "dataGridView1")
+                       grid.CurrentCell = grid(5, 0)
+                       Ui.Raise(grid, "CellContentClick", New DataGridViewCellEventArgs(5, 0))
+                       Dim waited = 0
+                       While Not File.Exists(marker) AndAlso waited < 5000
+                           Threading.Thread.Sleep(100)
+                           waited += 100
+                       End While
+                   Finally
+                       Environment.SetEnvironmentVariable("PATH", pathBefore)
+                   End Try
+                   Assert.Equal(Path.Combine(Ui.WorkDir, "save", "1_doc1.pdf"), File.ReadAllText(marker).TrimEnd())
                End Sub)
     End Sub
 
