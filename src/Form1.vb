@@ -23,14 +23,14 @@ Public Class Form1
         '
         Try
             Dim sb = New StringBuilder(300)
-            ' A missing key leaves "none" in the buffer, not an empty string, so the Access
-            ' fallback below applies only when conn is present but blank.
-            GetPrivateProfileString("ODBC", "conn", "none", sb, Convert.ToUInt32(sb.Capacity), ".\eform.ini")
+            ' A missing key leaves an empty string in the buffer, so the Access fallback below
+            ' applies when conn is missing or blank.
+            GetPrivateProfileString("ODBC", "conn", "", sb, Convert.ToUInt32(sb.Capacity), ".\eform.ini")
             If sb.ToString <> "" Then
                 con_str = sb.ToString
             End If
             sb = New StringBuilder(300)
-            GetPrivateProfileString("ODBC", "acfile", "none", sb, Convert.ToUInt32(sb.Capacity), ".\eform.ini")
+            GetPrivateProfileString("ODBC", "acfile", "", sb, Convert.ToUInt32(sb.Capacity), ".\eform.ini")
             If sb.ToString <> "" Then
                 acfile = sb.ToString
             End If
@@ -41,6 +41,7 @@ Public Class Form1
         Catch ex As Exception
             MessageBox.Show(Err.Description)
             Me.Close()
+            Exit Sub
         End Try
         '
         ' color ini
@@ -76,6 +77,7 @@ Public Class Form1
         Catch ex As Exception
             MessageBox.Show(Err.Description)
             Me.Close()
+            Exit Sub
         End Try
         comb_ini()
         value_ini()
@@ -141,6 +143,7 @@ Public Class Form1
             Cn.Close()
         Catch ex As Exception
             MessageBox.Show(Err.Description)
+            Cn.Close()
         End Try
     End Sub
     Private Sub ファイル名_DragDrop(sender As Object, e As DragEventArgs) Handles ファイル名.DragDrop
@@ -389,16 +392,16 @@ Public Class Form1
                     Cmd = New OdbcCommand(sql, Cn)
                     Dr = Cmd.ExecuteReader()
                     While Dr.Read()
-                        取引先名.Text = Dr("torinm")
-                        支払先名.Text = Dr("sihanm")
-                        金額.Text = CDbl(Dr("kin")).ToString("#,##0")
-                        biko.Text = Dr("biko")
-                        ファイル名.Text = Dr("fnm")
+                        取引先名.Text = Nz(Dr("torinm"))
+                        支払先名.Text = Nz(Dr("sihanm"))
+                        金額.Text = CDbl(Nz(Dr("kin"), 0)).ToString("#,##0")
+                        biko.Text = Nz(Dr("biko"))
+                        ファイル名.Text = Nz(Dr("fnm"))
                         ' ymd was written as "yyyy/MM/dd" text in cmd_登録_Click and is parsed back
                         ' here.
                         dateTimePicker1.Value = DateTime.Parse(Dr("ymd"))
-                        システム名.Text = Dr("sysnm")
-                        伝票No.Text = Dr("sysdno")
+                        システム名.Text = Nz(Dr("sysnm"))
+                        伝票No.Text = Nz(Dr("sysdno"))
                     End While
                     Dr.Close()
                     Cmd.Dispose()
@@ -417,6 +420,7 @@ Public Class Form1
 
             Catch ex As Exception
                 MessageBox.Show(Err.Description)
+                別画面.Dispose()
                 Exit Sub
             End Try
         End If

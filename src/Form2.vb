@@ -27,13 +27,13 @@ Public Class Form2
         Try
 
             Dim vSb As New StringBuilder(300)
-            Call GetPrivateProfileString("ODBC", "conn", "none", vSb, Convert.ToUInt32(vSb.Capacity), ".\eform.ini")
+            Call GetPrivateProfileString("ODBC", "conn", "", vSb, Convert.ToUInt32(vSb.Capacity), ".\eform.ini")
             If vSb.ToString <> "" Then
                 con_str = vSb.ToString
             End If
 
             Dim vSb2 As New StringBuilder(300)
-            Call GetPrivateProfileString("ODBC", "acfile", "none", vSb2, Convert.ToUInt32(vSb2.Capacity), ".\eform.ini")
+            Call GetPrivateProfileString("ODBC", "acfile", "", vSb2, Convert.ToUInt32(vSb2.Capacity), ".\eform.ini")
             If vSb2.ToString <> "" Then
                 acfile = vSb2.ToString
             End If
@@ -48,6 +48,7 @@ Public Class Form2
         Catch ex As Exception
             MessageBox.Show(Err.Description)
             Me.Close()
+            Exit Sub
         End Try
 
         Try
@@ -86,6 +87,7 @@ Public Class Form2
         Catch ex As Exception
             MessageBox.Show(Err.Description)
             Me.Close()
+            Exit Sub
         End Try
 
         ''  ■コンボボックス設定
@@ -228,8 +230,8 @@ Public Class Form2
             sqlStr += "AND (sysnm Like '%" + EscSql(システム名.Text) + "%') "
         End If
         ' 0 means no record-number filter.
-        If Convert.ToInt64(電子帳票No.Text) <> 0 Then
-            sqlStr += "AND (rno = " + CStr(Convert.ToInt64(電子帳票No.Text)) + ") "
+        If CLng(電子帳票No.Text) <> 0 Then
+            sqlStr += "AND (rno = " + CStr(CLng(電子帳票No.Text)) + ") "
         End If
         If 伝票No.Text <> "" Then
             ' Only a leading wildcard is used, so this matches slip numbers that end with the
@@ -502,7 +504,7 @@ Public Class Form2
                 objExcelCells(curRowIdx, colcnt).value = dataGridView1.Columns(colcnt - 1).HeaderText
                 curRowIdx += 1
                 For i = 0 To dt_rec.Rows.Count - 1
-                    vntData(i, 0) = String.Format(dt_rec.Rows(i).Item(colcnt - 1))
+                    vntData(i, 0) = String.Format("{0}", dt_rec.Rows(i).Item(colcnt - 1))
                 Next
 
                 objCellsFrom = objExcelCells(curRowIdx, colcnt)

@@ -28,14 +28,14 @@ Public Class Form3
             ' A relative path, so the ini file is looked up in the current working directory.
             io_file = ".\eform.ini"
             param = New System.Text.StringBuilder(300)
-            result = common.GetPrivateProfileString("ODBC", "conn", "none", param, System.Convert.ToUInt32(param.Capacity), io_file)
+            result = common.GetPrivateProfileString("ODBC", "conn", "", param, System.Convert.ToUInt32(param.Capacity), io_file)
             If param.ToString() <> "" Then
                 con_str = param.ToString()
             End If
 
             io_file = ".\eform.ini"
             param = New System.Text.StringBuilder(300)
-            result = common.GetPrivateProfileString("ODBC", "acfile", "none", param, System.Convert.ToUInt32(param.Capacity), io_file)
+            result = common.GetPrivateProfileString("ODBC", "acfile", "", param, System.Convert.ToUInt32(param.Capacity), io_file)
             If param.ToString() <> "" Then
                 acfile = param.ToString()
             End If
@@ -52,6 +52,7 @@ Public Class Form3
             ' エラーが発生した時の処理
             MessageBox.Show(Err.Description)
             Me.Close()
+            Exit Sub
         End Try
 
 
@@ -92,7 +93,7 @@ Public Class Form3
                 '番号参照
                 Dim srno As String
                 ' The owner must be a Form2. Otherwise the cast fails and the catch below closes
-                ' the form.
+                ' the form without reading a record.
                 srno = CType(Me.Owner, Form2).参照No.Text
                 番号.Text = srno
 
@@ -101,6 +102,7 @@ Public Class Form3
             ' エラーが発生した時の処理
             MessageBox.Show(Err.Description)
             Me.Close()
+            Exit Sub
         End Try
 
         ' This must run before the record is read, because it clears the combo text and the record
@@ -118,23 +120,23 @@ Public Class Form3
         ' rno is expected to match one row. If none matches, the fields stay empty.
         Do While aReader2.Read
             '取引先
-            取引先名.Text = aReader2("torinm")
+            取引先名.Text = common.Nz(aReader2("torinm"))
             '支払先
-            支払先名.Text = aReader2("sihanm")
+            支払先名.Text = common.Nz(aReader2("sihanm"))
             '金額
-            金額.Text = CDbl(aReader2("kin")).ToString("#,##0")
+            金額.Text = CDbl(common.Nz(aReader2("kin"), 0)).ToString("#,##0")
             '備考
-            biko.Text = aReader2("biko")
+            biko.Text = common.Nz(aReader2("biko"))
             'ファイル名
-            ファイル名.Text = aReader2("fnm")
+            ファイル名.Text = common.Nz(aReader2("fnm"))
             '取引日
             dateTimePicker1.Value = DateTime.Parse(aReader2("ymd"))
             'システム名
-            システム名.Text = aReader2("sysnm")
+            システム名.Text = common.Nz(aReader2("sysnm"))
             '伝票No.
-            伝票No.Text = aReader2("sysdno")
+            伝票No.Text = common.Nz(aReader2("sysdno"))
             ' '削除' marks a record that was deleted logically and still exists in the table.
-            If aReader2("sysskbn") = "削除" Then
+            If common.Nz(aReader2("sysskbn")) = "削除" Then
                 lbl_del.Visible = True
             Else
                 lbl_del.Visible = False

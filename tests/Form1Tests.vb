@@ -74,6 +74,7 @@ Public Class Form1Tests
                    Ui.AddRecord(1, "2026/02/03", "古い取引先", "", 100)
                    Ui.AddRecord(2, "2026/02/04", "取引先２", "支払先２", 2500)
                    Ui.AddRecord(3, "2026/02/05", "削除済", "", 1, sysskbn:="削除")
+                   Ui.Exec("UPDATE eform_info_d SET biko = NULL WHERE rno = 2")
                    Dim listed As New List(Of Object)
                    Ui.OnDialog(Of F_参照)(Sub(d)
                                             Dim grid = Ui.Find(Of DataGridView)(d, "dataGridView1")

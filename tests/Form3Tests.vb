@@ -3,6 +3,8 @@ Public Class Form3Tests
     Private Shared Function OpenFromGrid(handler As Action(Of Form3)) As Form2
         Ui.AddRecord(1, "2026/01/10", "ＡＢＣ商事", "東京電力", 1000, "X-100")
         Ui.AddRecord(2, "2026/02/15", "ＸＹＺ工業", "", 5000, "Y-200")
+        ' A record written by another system may have no note.
+        Ui.Exec("UPDATE eform_info_d SET biko = NULL WHERE rno = 2")
         Dim f As New Form2()
         f.Show()
         Ui.Click(f, "cmd_抽出")
@@ -58,6 +60,22 @@ Public Class Form3Tests
                                 End Sub)
                    Assert.Equal({"取引先は省略できません。"}, Ui.Messages)
                    Assert.Equal({"ＸＹＺ工業", "新規"}, Ui.Query("SELECT torinm, sysskbn FROM eform_info_d WHERE rno = 2").Rows(0).ItemArray)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WhenTheConnectionFailsTheEditScreenClosesAndTheSearchStays()
+        Ui.Run(Sub()
+                   Ui.AddRecord(1, "2026/01/10", "ＡＢＣ商事", "東京電力", 1000)
+                   Dim f As New Form2()
+                   f.Show()
+                   Ui.Click(f, "cmd_抽出")
+                   Ui.WriteIni("", "C:\data\missing.accdb")
+                   Dim grid = Ui.Find(Of DataGridView)(f, "dataGridView1")
+                   grid.CurrentCell = grid(0, 0)
+                   Ui.Raise(grid, "CellContentClick", New DataGridViewCellEventArgs(0, 0))
+                   Assert.Single(Ui.Messages)
+                   Assert.Equal(1, grid.Rows.Count)
                End Sub)
     End Sub
 

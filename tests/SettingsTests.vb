@@ -62,6 +62,24 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub AnAccessFileAloneBuildsTheAccessConnectionOnEveryScreen()
+        Ui.Run(Sub()
+                   File.WriteAllText(Path.Combine(Ui.WorkDir, "eform.ini"), "[ODBC]" & vbLf & "acfile=C:\data\eform.accdb" & vbLf)
+                   Dim access = "Driver={Microsoft Access Driver (*.mdb, *.accdb)};DBQ=C:\data\eform.accdb; Uid=; Pwd =;"
+                   Dim menu As New start()
+                   menu.Show()
+                   Dim register As New Form1()
+                   register.Show()
+                   Dim search As New Form2()
+                   search.Show()
+                   ' Without a record number the edit screen closes once its connection fails.
+                   Dim edit As New Form3()
+                   edit.ShowDialog()
+                   Assert.Equal({access, access, access, access}, {menu.con_str, register.con_str, search.con_str, edit.con_str})
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub InitialSettingsShowTheRowAndAWriteReachesANewMenu()
         Ui.Run(Sub()
                    Ui.OnDialog(Of F_初期設定)(Sub(f)
