@@ -20,10 +20,10 @@ Public Class F_設定
         Dim buf2 As New StringBuilder(300)
 
         ' A missing key returns an empty string, so on first use both boxes start empty.
-        GetPrivateProfileString("ODBC", "conn", "", buf, Convert.ToUInt32(buf.Capacity), ".\\eform.ini")
+        GetPrivateProfileString("ODBC", "conn", "", buf, buf.Capacity, ".\\eform.ini")
         DSN名.Text = buf.ToString
 
-        GetPrivateProfileString("ODBC", "acfile", "", buf2, Convert.ToUInt32(buf2.Capacity), ".\\eform.ini")
+        GetPrivateProfileString("ODBC", "acfile", "", buf2, buf2.Capacity, ".\\eform.ini")
         ファイル名.Text = buf2.ToString
     End Sub
 

@@ -25,12 +25,12 @@ Public Class Form1
             Dim sb = New StringBuilder(300)
             ' A missing key leaves an empty string in the buffer, so the Access fallback below
             ' applies when conn is missing or blank.
-            GetPrivateProfileString("ODBC", "conn", "", sb, Convert.ToUInt32(sb.Capacity), ".\eform.ini")
+            GetPrivateProfileString("ODBC", "conn", "", sb, sb.Capacity, ".\eform.ini")
             If sb.ToString <> "" Then
                 con_str = sb.ToString
             End If
             sb = New StringBuilder(300)
-            GetPrivateProfileString("ODBC", "acfile", "", sb, Convert.ToUInt32(sb.Capacity), ".\eform.ini")
+            GetPrivateProfileString("ODBC", "acfile", "", sb, sb.Capacity, ".\eform.ini")
             If sb.ToString <> "" Then
                 acfile = sb.ToString
             End If
@@ -191,7 +191,6 @@ Public Class Form1
     Private Sub cmd_登録_Click(sender As Object, e As EventArgs) Handles cmd_登録.Click
         Dim rno As Long = 0
         Dim sql As String
-        Dim msg As String = ""
 
         Dim mac As String
         Dim upterm As String
@@ -199,11 +198,11 @@ Public Class Form1
         取引先名.Text = Nz(取引先名.Text, "")
         ' A client and a file are required. The other text fields may be empty.
         If 取引先名.Text = "" Then
-            msg = CStr(MsgBox("取引先は省略できません。", vbExclamation))
+            MsgBox("取引先は省略できません。", vbExclamation)
             Exit Sub
         End If
         If ファイル名.Text = "" Then
-            msg = CStr(MsgBox("ファイルは省略できません。", vbExclamation))
+            MsgBox("ファイルは省略できません。", vbExclamation)
             Exit Sub
         End If
         支払先名.Text = Nz(支払先名.Text, "")
@@ -272,7 +271,7 @@ Public Class Form1
 
                 Cmd.Transaction = widdom
 
-                msg = CStr(Cmd.ExecuteNonQuery)
+                Cmd.ExecuteNonQuery()
 
                 ' VB strings have no escapes, so "\\" inserts two backslashes, which Windows path
                 ' handling accepts. This name must match the fnm value in @fnm, because the lookup
@@ -297,7 +296,7 @@ Public Class Form1
         '
         '   再表示
         '
-        msg = CStr(MsgBox("登録しました。", MsgBoxStyle.Information))
+        MsgBox("登録しました。", MsgBoxStyle.Information)
         dateTimePicker1.Select()
         dateTimePicker1.Focus()
         comb_ini()
@@ -314,7 +313,7 @@ Public Class Form1
 
         cal.p_ymd = dateTimePicker1.Value      ' 表示する年月日をグローバル変数に渡す。
         別画面.StartPosition = FormStartPosition.CenterParent
-        If DialogResult.OK = 別画面.ShowDialog(CType(Me, IWin32Window)) Then
+        If DialogResult.OK = 別画面.ShowDialog(Me) Then
             Dim result As Date = cal.p_ymd                           ' グローバル変数から戻された値を取得する
             dateTimePicker1.Value = result
         End If
@@ -378,7 +377,7 @@ Public Class Form1
         p_no = 0
         Ref_no.Text = ""
         別画面.StartPosition = FormStartPosition.CenterParent
-        If DialogResult.OK = 別画面.ShowDialog(CType(Me, IWin32Window)) Then
+        If DialogResult.OK = 別画面.ShowDialog(Me) Then
             Ref_no.Text = p_no.ToString
             Try
                 Dim fname As String
@@ -389,8 +388,6 @@ Public Class Form1
 
                     Dim Cmd As New OdbcCommand(sql, Cn)
                     Dim Dr As OdbcDataReader = Cmd.ExecuteReader()
-                    Cmd = New OdbcCommand(sql, Cn)
-                    Dr = Cmd.ExecuteReader()
                     While Dr.Read()
                         取引先名.Text = Nz(Dr("torinm"))
                         支払先名.Text = Nz(Dr("sihanm"))

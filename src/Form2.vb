@@ -27,13 +27,13 @@ Public Class Form2
         Try
 
             Dim vSb As New StringBuilder(300)
-            Call GetPrivateProfileString("ODBC", "conn", "", vSb, Convert.ToUInt32(vSb.Capacity), ".\eform.ini")
+            Call GetPrivateProfileString("ODBC", "conn", "", vSb, vSb.Capacity, ".\eform.ini")
             If vSb.ToString <> "" Then
                 con_str = vSb.ToString
             End If
 
             Dim vSb2 As New StringBuilder(300)
-            Call GetPrivateProfileString("ODBC", "acfile", "", vSb2, Convert.ToUInt32(vSb2.Capacity), ".\eform.ini")
+            Call GetPrivateProfileString("ODBC", "acfile", "", vSb2, vSb2.Capacity, ".\eform.ini")
             If vSb2.ToString <> "" Then
                 acfile = vSb2.ToString
             End If
@@ -147,7 +147,6 @@ Public Class Form2
                 システム名.ValueMember = "sysnm"
                 システム名.Text = ""
 
-                da3.Dispose()
                 cn_y.Close()
             End Using
 
@@ -245,7 +244,6 @@ Public Class Form2
         sqlStr += "Order By rno Desc"
 
         ' A new table is made for each search. The Excel export reads dt_rec, not the grid.
-        dt_rec = Nothing
         dt_rec = New DataTable
 
         Try

@@ -23,19 +23,16 @@ Public Class Form3
             Dim io_file As String
             Dim param As System.Text.StringBuilder
 
-            Dim result As Integer
-
             ' A relative path, so the ini file is looked up in the current working directory.
             io_file = ".\eform.ini"
             param = New System.Text.StringBuilder(300)
-            result = common.GetPrivateProfileString("ODBC", "conn", "", param, System.Convert.ToUInt32(param.Capacity), io_file)
+            common.GetPrivateProfileString("ODBC", "conn", "", param, param.Capacity, io_file)
             If param.ToString() <> "" Then
                 con_str = param.ToString()
             End If
 
-            io_file = ".\eform.ini"
             param = New System.Text.StringBuilder(300)
-            result = common.GetPrivateProfileString("ODBC", "acfile", "", param, System.Convert.ToUInt32(param.Capacity), io_file)
+            common.GetPrivateProfileString("ODBC", "acfile", "", param, param.Capacity, io_file)
             If param.ToString() <> "" Then
                 acfile = param.ToString()
             End If
@@ -249,7 +246,6 @@ Public Class Form3
                 dbSelect = dbSelect & " WHERE rno=" & Convert.ToInt64(番号.Text)
 
                 Dim command As OdbcCommand
-                Dim stext As String
                 command = New OdbcCommand(dbSelect, con)
                 ' ODBC binds parameters by position and ignores their names, so these calls must
                 ' follow the order of the ? marks: ymd, torinm, sihanm, biko, sysnm, sysdno.
@@ -259,7 +255,7 @@ Public Class Form3
                 command.Parameters.AddWithValue("biko", biko.Text)
                 command.Parameters.AddWithValue("sysnm", システム名.Text)
                 command.Parameters.AddWithValue("sysdno", 伝票No.Text)
-                stext = command.ExecuteNonQuery()
+                command.ExecuteNonQuery()
                 command.Dispose()
 
                 con.Close()
@@ -358,7 +354,7 @@ Public Class Form3
     End Sub
 
     Private Sub cmd_削除_Click(sender As Object, e As EventArgs) Handles cmd_削除.Click
-        Dim rt As String
+        Dim rt As MsgBoxResult
         rt = MsgBox("削除設定をしてよろしいですか？（物理的な削除はしません。非表示になるだけです。）", vbYesNo + vbCritical + vbQuestion)
         If rt <> vbNo Then
             Try
@@ -378,9 +374,8 @@ Public Class Form3
                     dbSelect = dbSelect & " WHERE rno=" & Convert.ToInt64(番号.Text)
 
                     Dim command As OdbcCommand
-                    Dim stext As String
                     command = New OdbcCommand(dbSelect, con)
-                    stext = command.ExecuteNonQuery()
+                    command.ExecuteNonQuery()
                     command.Dispose()
 
                     con.Close()

@@ -81,6 +81,6 @@ As Integer
 
         ' Returns 40 lowercase hex characters with no dashes. A missing file throws when the
         ' FileStream opens.
-        Return BitConverter.ToString(bs).ToLower().Replace("-", "").ToString()
+        Return BitConverter.ToString(bs).ToLower().Replace("-", "")
     End Function
 End Class

@@ -11,11 +11,11 @@ Public Class start
         Try
 
             Dim buf_con As New StringBuilder(300)
-            GetPrivateProfileString("ODBC", "conn", "", buf_con, Convert.ToUInt32(buf_con.Capacity), ".\eform.ini")
+            GetPrivateProfileString("ODBC", "conn", "", buf_con, buf_con.Capacity, ".\eform.ini")
             If buf_con.ToString <> "" Then con_str = buf_con.ToString
 
             Dim buf_acfile As New StringBuilder(300)
-            GetPrivateProfileString("ODBC", "acfile", "", buf_acfile, Convert.ToUInt32(buf_acfile.Capacity), ".\eform.ini")
+            GetPrivateProfileString("ODBC", "acfile", "", buf_acfile, buf_acfile.Capacity, ".\eform.ini")
             If buf_acfile.ToString <> "" Then acfile = buf_acfile.ToString
 
             ' An ODBC string takes priority: the Access file is used only when conn is empty, as
