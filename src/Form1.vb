@@ -53,7 +53,7 @@ Public Class Form1
                 sql = "SELECT * FROM ef_cnt_tbl"
                 Dim Cmd As New OdbcCommand(sql, Cn)
                 Dim Dr As OdbcDataReader = Cmd.ExecuteReader()
-                Dim i As Object
+                Dim bcolor As Object
                 Dim r As Object
                 Dim g As Object
                 Dim b As Object
@@ -62,14 +62,13 @@ Public Class Form1
                 While Dr.Read()
                     Me.Text = "電子帳票登録 - " & Dr("syamei").ToString()
                     保存場所.Text = Dr("save_fold")
-                    i = Dr("bcolor") ' colorの取得
-                    ' bcolor holds red in the low byte. Example: 33023 gives r=0, g=128, b=255,
-                    ' and FromArgb(b, g, r) paints red 255, green 128, blue 0. Values above
-                    ' 16777215 make FromArgb throw.
-                    r = Math.Truncate(i / 65536)
-                    g = Math.Truncate((i - 65536 * r) / 256)
-                    b = i - 65536 * r - 256 * g
-                    Me.BackColor = System.Drawing.Color.FromArgb(b, g, r)
+                    bcolor = Dr("bcolor") ' colorの取得
+                    ' bcolor holds red in the low byte. Example: 33023 gives red 255, green 128,
+                    ' blue 0. Values above 16777215 make FromArgb throw.
+                    b = Math.Truncate(bcolor / 65536)
+                    g = Math.Truncate((bcolor - 65536 * b) / 256)
+                    r = bcolor - 65536 * b - 256 * g
+                    Me.BackColor = System.Drawing.Color.FromArgb(r, g, b)
                 End While
                 Dr.Close()
                 Cmd.Dispose()
@@ -231,8 +230,8 @@ Public Class Form1
                 Exit Sub
             End Try
 
-            Dim widdom As OdbcTransaction
-            widdom = Cn.BeginTransaction() ' トランザクションの開始
+            Dim transaction As OdbcTransaction
+            transaction = Cn.BeginTransaction() ' トランザクションの開始
 
 
             Try
@@ -269,7 +268,7 @@ Public Class Form1
                 Cmd.Parameters.AddWithValue("@sysdno", 伝票No.Text)
                 Cmd.Parameters.AddWithValue("@biko", biko.Text)
 
-                Cmd.Transaction = widdom
+                Cmd.Transaction = transaction
 
                 Cmd.ExecuteNonQuery()
 
@@ -282,13 +281,13 @@ Public Class Form1
 
                 ' The copy runs before the commit so that a failed copy rolls back the inserted
                 ' row. File.Copy throws if the target already exists.
-                widdom.Commit() ' コミット
+                transaction.Commit() ' コミット
 
                 Cmd.Dispose()
                 Cn.Close()
             Catch ex As Exception
                 MessageBox.Show(Err.Description)
-                widdom.Rollback()
+                transaction.Rollback()
                 MessageBox.Show("登録を中止しました。")
                 Exit Sub
             End Try
@@ -321,19 +320,19 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Enter moves focus forward and Shift+Enter moves it back. reversAccess is True when Shift is
-    ''' not held.
+    ''' Enter moves focus forward and Shift+Enter moves it back. forward is True when Shift is not
+    ''' held.
     ''' </summary>
     Private Sub Form1_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        Dim reversAccess As Boolean
+        Dim forward As Boolean
         ' Enterキーの時。
         If e.KeyCode = Keys.Enter Then
 
             ' Shiftキーが押されていたかどうか。
-            reversAccess = e.Modifiers <> Keys.Shift
+            forward = e.Modifiers <> Keys.Shift
 
             ' フォーカスを移動する。
-            SelectNextControl(Me.ActiveControl, reversAccess, True, True, True)
+            SelectNextControl(Me.ActiveControl, forward, True, True, True)
         End If
     End Sub
     ' KeyDownは連続すると単発時【Enter,Enter】、連続時【Enter,Enter,Enter】みたいになる。

@@ -74,10 +74,10 @@ Public Class Form2
                     ' The stored colour is split into bytes from high to low, and the lowest byte
                     ' becomes red, so the integer is in BGR order. For example, 255 gives red and
                     ' 16711680 (255 × 65536) gives blue.
-                    Dim r As Object = Math.Truncate(bcolor / 65536)
-                    Dim g As Object = Math.Truncate((bcolor - (65536 * r)) / 256)
-                    Dim b As Object = (bcolor - (65536 * r)) - (256 * g)
-                    Me.BackColor = Color.FromArgb(b, g, r)
+                    Dim b As Object = Math.Truncate(bcolor / 65536)
+                    Dim g As Object = Math.Truncate((bcolor - (65536 * b)) / 256)
+                    Dim r As Object = (bcolor - (65536 * b)) - (256 * g)
+                    Me.BackColor = Color.FromArgb(r, g, b)
 
                 End While
                 odr.Close()
@@ -325,22 +325,22 @@ Public Class Form2
         Dim row As Integer
         col = e.ColumnIndex
         row = e.RowIndex
-        Dim kara As String
+        Dim fname As String
 
         If col = 5 Then
-            kara = dataGridView1.CurrentRow.Cells(5).Value
+            fname = dataGridView1.CurrentRow.Cells(5).Value
 
             Dim ps As New Process
             ' VB strings have no escape sequences, so this inserts two backslashes between the
             ' folder and the file name.
-            kara = 保存場所.Text + "\\" + kara
+            fname = 保存場所.Text + "\\" + fname
             ' The file is opened with whatever program the shell associates with it. On Unix,
             ' Mono's shell execute never reaches the desktop's opener, so xdg-open is named.
             If Environment.OSVersion.Platform = PlatformID.Unix Then
                 ps.StartInfo.FileName = "xdg-open"
-                ps.StartInfo.Arguments = """" + kara.Replace("\", "/") + """"
+                ps.StartInfo.Arguments = """" + fname.Replace("\", "/") + """"
             Else
-                ps.StartInfo.FileName = kara
+                ps.StartInfo.FileName = fname
             End If
             ps.Start()
         End If

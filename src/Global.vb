@@ -71,9 +71,9 @@ As Integer
         Return strTemp
     End Function
 
-    Public Shared Function GetFHashValue(ByVal str1 As String) As String
+    Public Shared Function GetFHashValue(ByVal fileName As String) As String
 
-        Dim fs As New IO.FileStream(str1, IO.FileMode.Open, IO.FileAccess.Read)
+        Dim fs As New IO.FileStream(fileName, IO.FileMode.Open, IO.FileAccess.Read)
         Dim sha1 As Security.Cryptography.SHA1 = Security.Cryptography.SHA1.Create()
         Dim bs As Byte() = sha1.ComputeHash(fs)
         sha1.Clear()
