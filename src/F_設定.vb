@@ -20,10 +20,10 @@ Public Class F_設定
         Dim buf2 As New StringBuilder(300)
 
         ' A missing key returns an empty string, so on first use both boxes start empty.
-        GetPrivateProfileString("ODBC", "conn", "", buf, buf.Capacity, ".\\eform.ini")
+        GetPrivateProfileString("ODBC", "conn", "", buf, buf.Capacity, ".\eform.ini")
         DSN名.Text = buf.ToString
 
-        GetPrivateProfileString("ODBC", "acfile", "", buf2, buf2.Capacity, ".\\eform.ini")
+        GetPrivateProfileString("ODBC", "acfile", "", buf2, buf2.Capacity, ".\eform.ini")
         ファイル名.Text = buf2.ToString
     End Sub
 
@@ -43,7 +43,7 @@ Public Class F_設定
             End If
         End If
 
-        buf.Append(".\\eform.ini")
+        buf.Append(".\eform.ini")
         ' These are the same section and keys that start reads at load.
         WritePrivateProfileString("ODBC", "conn", DSN名.Text, buf)
         WritePrivateProfileString("ODBC", "acfile", ファイル名.Text, buf)

@@ -272,10 +272,9 @@ Public Class Form1
 
                 Cmd.ExecuteNonQuery()
 
-                ' VB strings have no escapes, so "\\" inserts two backslashes, which Windows path
-                ' handling accepts. This name must match the fnm value in @fnm, because the lookup
-                ' rebuilds the path from 保存場所 and fnm.
-                fname_tmp = 保存場所.Text & "\\" & rno & "_" & System.IO.Path.GetFileName(ファイル名.Text)
+                ' This name must match the fnm value in @fnm, because the lookup rebuilds the path
+                ' from 保存場所 and fnm.
+                fname_tmp = 保存場所.Text & "\" & rno & "_" & System.IO.Path.GetFileName(ファイル名.Text)
                 'ファイルコピー
                 System.IO.File.Copy(ファイル名.Text, fname_tmp)
 
@@ -404,7 +403,7 @@ Public Class Form1
                     Cn.Close()
                     ' fnm already includes the rno prefix, so the save folder alone completes the
                     ' path.
-                    fname = 保存場所.Text & "\\" & ファイル名.Text
+                    fname = 保存場所.Text & "\" & ファイル名.Text
                     AxAcroPDF1.LoadFile(fname)
                     hash値.Text = GetFHashValue(fname)
                     ' ファイル名 is cleared after loading, so 登録 refuses to run until a new file is

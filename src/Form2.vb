@@ -331,9 +331,7 @@ Public Class Form2
             fname = dataGridView1.CurrentRow.Cells(5).Value
 
             Dim ps As New Process
-            ' VB strings have no escape sequences, so this inserts two backslashes between the
-            ' folder and the file name.
-            fname = 保存場所.Text + "\\" + fname
+            fname = 保存場所.Text + "\" + fname
             ' The file is opened with whatever program the shell associates with it. On Unix,
             ' Mono's shell execute never reaches the desktop's opener, so xdg-open is named.
             If Environment.OSVersion.Platform = PlatformID.Unix Then

@@ -146,7 +146,7 @@ Public Class Form3
         'PDF表示処理
         Dim fileName2 As String
 
-        fileName2 = 保存場所.Text & "\\" & ファイル名.Text
+        fileName2 = 保存場所.Text & "\" & ファイル名.Text
 
         'カーソルを最初の項目に
         dateTimePicker1.Select()
@@ -399,9 +399,7 @@ Public Class Form3
         'PDF表示処理
         Dim fileName2 As String
 
-        ' VB strings have no escapes, so "\\" adds two backslashes, which Windows paths accept as
-        ' one separator.
-        fileName2 = 保存場所.Text & "\\" & ファイル名.Text
+        fileName2 = 保存場所.Text & "\" & ファイル名.Text
 
         AxAcroPDF1.LoadFile(fileName2)
 

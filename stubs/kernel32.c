@@ -9,8 +9,8 @@
 #include <string.h>
 #include <strings.h>
 
-/* The code names its file ".\eform.ini" or ".\\eform.ini": backslashes become slashes, so both
-   mean eform.ini in the working directory. */
+/* The code names its file ".\eform.ini": backslashes become slashes, so it means eform.ini in
+   the working directory. */
 static void unix_path(const char *name, char *path, size_t size)
 {
     size_t i;

@@ -88,7 +88,7 @@ Public Class Form3Tests
                                     shown = Ui.Find(Of AxAcroPDFLib.AxAcroPDF)(d, "AxAcroPDF1").Text
                                     d.Close()
                                 End Sub)
-                   Assert.Equal("save\\2_doc2.pdf", shown)
+                   Assert.Equal("save\2_doc2.pdf", shown)
                End Sub)
     End Sub
 End Class
